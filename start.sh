@@ -17,6 +17,7 @@ if [ -z "$(psql_super -c "SELECT 1 FROM pg_database WHERE datname = 'pharmacysto
 fi
 { echo "SET ROLE pharmacystore;"; cat "$site/App_Data/IndentSearch.sql"; } | psql_super -d pharmacystore
 
+fastcgi=127.0.0.1:$((port + 1000))
 conf=$(mktemp -d)
 cat > "$conf/nginx.conf" <<CONF
 daemon off;
@@ -29,7 +30,7 @@ http {
     listen 127.0.0.1:$port;
     root $site;
     location / {
-      fastcgi_pass 127.0.0.1:$((port + 1000));
+      fastcgi_pass $fastcgi;
       include /etc/nginx/fastcgi_params;
       fastcgi_param PATH_INFO "";
       fastcgi_param SCRIPT_FILENAME \$document_root\$fastcgi_script_name;
@@ -37,7 +38,7 @@ http {
   }
 }
 CONF
-fastcgi-mono-server4 --applications=/:"$site" --socket=tcp:127.0.0.1:$((port + 1000)) &
+fastcgi-mono-server4 --applications=/:"$site" --socket=tcp:$fastcgi &
 trap 'kill $! 2>/dev/null; rm -rf "$conf"' EXIT
 echo "Indent Wise Search: http://127.0.0.1:$port/PharmacyStore/IndentSearch.aspx"
 nginx -c "$conf/nginx.conf"
