@@ -45,6 +45,9 @@ Partial Class PharmacyStore_IndentSearch
         Catch ex As Exception
             Dim obj As New GenFunction
             obj.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            rptINTWiseSearch.DataSource = Nothing
+            rptINTWiseSearch.DataBind()
+            System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "searcherror", "alert('The search failed. Please try again.');", True)
         End Try
     End Sub
 
@@ -74,9 +77,12 @@ Partial Class PharmacyStore_IndentSearch
             End If
 
         Catch ex As Exception
-            ' Failures are logged and not rethrown, so the previous results stay shown.
+            ' A failure is logged, the results are cleared and the user is told, so no earlier rows pass for its answer.
             Dim obj As New GenFunction
             obj.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
+            rptINTWiseSearch.DataSource = Nothing
+            rptINTWiseSearch.DataBind()
+            System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "searcherror", "alert('The search failed. Please try again.');", True)
         End Try
     End Sub
 End Class

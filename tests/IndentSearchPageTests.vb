@@ -95,18 +95,24 @@ Public Class IndentSearchPageTests
     End Sub
 
     <Fact>
-    Public Sub AFailedSearchIsLoggedAndTheRowsShownBeforeStay()
+    Public Sub AFailedSearchIsLoggedAndShownAsAFailureInPlaceOfTheRowsShownBefore()
         Dim listed = Search(SignIn("TEST-A"), "")
         Dim logFile = Path.Combine(SiteDir, "App_Data", "ErrorLog.txt")
         Dim logged = If(File.Exists(logFile), File.ReadAllText(logFile).Length, 0)
         Sql("REVOKE SELECT ON indent FROM CURRENT_USER")
-        Dim html As String
+        Dim numberSearch, emptySearch As String
         Try
-            html = Search(listed, "7")
+            numberSearch = Search(listed, "7")
+            emptySearch = Search(listed, "")
         Finally
             Sql("GRANT SELECT ON indent TO CURRENT_USER")
         End Try
-        Assert.Contains("Method : INTsearchBtn_Click , Exception: ", File.ReadAllText(logFile).Substring(logged))
-        Assert.Equal(Rows(listed), Rows(html))
+        Dim log = File.ReadAllText(logFile).Substring(logged)
+        Assert.Contains("Method : INTsearchBtn_Click , Exception: ", log)
+        Assert.Contains("Method : loadful , Exception: ", log)
+        For Each html In {numberSearch, emptySearch}
+            Assert.DoesNotContain("<th>Indent#</th>", html)
+            Assert.Contains("alert('The search failed. Please try again.');", html)
+        Next
     End Sub
 End Class
