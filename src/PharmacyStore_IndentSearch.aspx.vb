@@ -27,8 +27,7 @@ Partial Class PharmacyStore_IndentSearch
         Try
             Dim databl As New IndentSearchBLL
 
-            Dim dtBlank As New DataTable
-            Dim dtchk As New DataTable
+            Dim dtBlank As DataTable
             Dim STRCounter As String = CStr(Session("StoreCounter"))
 
             dtBlank = databl.INTwiseSearch("", STRCounter)
@@ -40,7 +39,7 @@ Partial Class PharmacyStore_IndentSearch
             ' The startup script runs after the page's controls load. The block script is emitted
             ' earlier. Fixed keys keep each script to one registration per page.
             System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "getscript1", "onL()", True)
-            System.Web.UI.ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), "getscript", ("setPageNation()"), True)
+            System.Web.UI.ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), "getscript", "setPageNation()", True)
 
         Catch ex As Exception
             Dim obj As New GenFunction
@@ -60,8 +59,7 @@ Partial Class PharmacyStore_IndentSearch
             Else
                 Dim databl As New IndentSearchBLL
                 Dim STRCounter As String = CStr(Session("StoreCounter"))
-                Dim dt As New DataTable
-                Dim dtchk As New DataTable
+                Dim dt As DataTable
                 ' Requests are matched on six-digit numbers, so "42" becomes "000042"; input of
                 ' six or more characters is left unchanged. The padded value is written back so
                 ' the box shows what was searched.
@@ -73,7 +71,7 @@ Partial Class PharmacyStore_IndentSearch
                 rptINTWiseSearch.DataBind()
 
                 System.Web.UI.ScriptManager.RegisterStartupScript(Me, Me.GetType(), "getscript1", "onL()", True)
-                System.Web.UI.ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), "getscript", ("setPageNation()"), True)
+                System.Web.UI.ScriptManager.RegisterClientScriptBlock(Me, Me.GetType(), "getscript", "setPageNation()", True)
             End If
 
         Catch ex As Exception
